@@ -12,6 +12,21 @@ Imports System.Reflection
 Partial Public Class IP_IpPackageBilling
     Inherits System.Web.UI.Page
 
+    ''' <summary>
+    ''' Amounts are formatted to the hospital's decimal places; hidDeccount carries them to the
+    ''' repeaters' bindings.
+    ''' </summary>
+    Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+        decCount = CInt(System.Configuration.ConfigurationManager.AppSettings("DecimalPlaces"))
+        If Not IsPostBack Then
+            hidDeccount.Value = decCount
+        End If
+    End Sub
+
+    Protected Sub btnPatientSearch_Click(sender As Object, e As EventArgs) Handles btnPatientSearch.Click
+        LoadPatientInfo()
+    End Sub
+
     Private Function CheckBlockPatient(ByVal PatientNo As String) As Boolean
         Dim clsBLL As MRDPatientLinkingBLL = New MRDPatientLinkingBLL()
         Dim BlockStatus As DataTable = New DataTable

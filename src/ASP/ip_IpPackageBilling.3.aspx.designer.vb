@@ -5,51 +5,6 @@ Namespace ASP
 Partial Public Class ip_ippackagebilling_aspx
     Inherits Global.IP_IpPackageBilling
 
-    '''<summary>
-    '''txtRomGross control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtRomGross As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtRomDiscount control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtRomDiscount As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtRomNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtRomNet As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''BillTotRom control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents BillTotRom As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''BillMainRom control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents BillMainRom As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControltxtRomGross() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText()

@@ -101,7 +101,7 @@ Partial Public Class ip_ippackagebilling_aspx
         DvDataTable = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "DvDataTable"
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "color: Black; width: 100%; margin-top: -6px;" & vbCrLf & "                                                            height: auto; padding-top: 10px; float: left; height: 24%;")
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "color: Black; width: 100%; margin-top: -6px;" & vbCrLf & "                                                            padding-top: 10px; float: left; height: 24%;")
         Dim repeater As Repeater
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            "))
