@@ -6,6 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class ip_ippackagebilling_aspx
         Inherits Global.IP_IpPackageBilling
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 

@@ -115,23 +115,23 @@ Namespace Cylaza.Mediware.CAS.Domain
                             Dim released As Object = If(item.ReleaseDate = Date.MinValue, Nothing, item.ReleaseDate)
                             Select Case item.Transtype & item.Addrow
                                 Case "ROM", "ROME"
-                                    Db.Command(connection, "UPDATE room_occupancy SET pk_code = NULLIF(@p3, ''), " &
-                                               "rmd_relesedate = CASE WHEN @p4 = 'E' THEN @p5 ELSE rmd_relesedate END, " &
-                                               "rmc_relesetype = CASE WHEN @p4 = 'E' THEN @p6 ELSE rmc_relesetype END " &
+                                    Db.Command(connection, "UPDATE room_occupancy SET pk_code = NULLIF(@p3::text, ''), " &
+                                               "rmd_relesedate = CASE WHEN @p4 = 'E' THEN @p5::timestamp ELSE rmd_relesedate END, " &
+                                               "rmc_relesetype = CASE WHEN @p4 = 'E' THEN @p6::text ELSE rmc_relesetype END " &
                                                "WHERE ipno = @p0 AND rm_slno::text = @p1 AND rmc_occupby = @p2",
                                                {ipNo, item.Billslno, item.Occupby, item.Pkcode, item.Addrow, released, item.ReleaseType}).ExecuteNonQuery()
                                 Case "ROMN"
                                     Dim newSlno As Object = Db.Command(connection, "INSERT INTO room_occupancy (rmc_occupby, ipno, bd_code, rmc_rtcode, rmd_occupdate, rmd_relesedate, rmc_relesetype, patienttype, pk_code) " &
-                                               "SELECT rmc_occupby, ipno, bd_code, rmc_rtcode, @p3, @p4, @p5, patienttype, NULLIF(@p6, '') FROM room_occupancy " &
+                                               "SELECT rmc_occupby, ipno, bd_code, rmc_rtcode, @p3, @p4::timestamp, @p5::text, patienttype, NULLIF(@p6::text, '') FROM room_occupancy " &
                                                "WHERE ipno = @p0 AND rm_slno::text = @p1 AND rmc_occupby = @p2 RETURNING rm_slno",
                                                {ipNo, item.Billslno, item.Occupby, item.OccupDate, released, item.ReleaseType, item.Pkcode}).ExecuteScalar()
                                     Db.Command(connection, "INSERT INTO room_rent_detail (rm_slno, rmc_occupby, rpc_scheme, rdn_amount, rdn_discountper) " &
                                                "SELECT @p2, rmc_occupby, rpc_scheme, rdn_amount, rdn_discountper FROM room_rent_detail WHERE rm_slno::text = @p0 AND rmc_occupby = @p1",
                                                {item.Billslno, item.Occupby, newSlno}).ExecuteNonQuery()
                                 Case Else
-                                    Db.Command(connection, "UPDATE bill_line SET pk_code = COALESCE(NULLIF(@p1, ''), @p2) WHERE ipno = @p0 AND category = @p3 AND bill_slno = @p4 " &
-                                               "AND (@p5 IS NULL OR item_code = @p5) AND (@p6 IS NULL OR bill_cnt = @p6) AND (@p7 IS NULL OR doc_type = @p7) " &
-                                               "AND (@p8 IS NULL OR itc_slno = @p8) AND (@p9 IS NULL OR itc_docno = @p9)",
+                                    Db.Command(connection, "UPDATE bill_line SET pk_code = COALESCE(NULLIF(@p1::text, ''), @p2) WHERE ipno = @p0 AND category = @p3 AND bill_slno = @p4 " &
+                                               "AND (@p5::text IS NULL OR item_code = @p5) AND (@p6::text IS NULL OR bill_cnt = @p6) AND (@p7::text IS NULL OR doc_type = @p7) " &
+                                               "AND (@p8::text IS NULL OR itc_slno = @p8) AND (@p9::text IS NULL OR itc_docno = @p9)",
                                                {ipNo, item.Pkcode, pkCode, If(item.Transtype = "SVC", "SVR", item.Transtype), item.Billslno,
                                                 item.Itemcode, item.Billcnt, item.Doctype, item.Itcslno, item.Itcdocno}).ExecuteNonQuery()
                             End Select
