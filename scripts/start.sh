@@ -20,6 +20,7 @@ if [ "$1" = stop ]; then
 fi
 
 mkdir -p "$RUN"
+chmod 755 "$RUN"
 if [ "$(id -u)" = 0 ]; then chown postgres "$RUN"; fi
 if [ ! -d "$RUN/pg" ]; then
     as_pg "$PGBIN/initdb" -D "$RUN/pg" -A trust -U postgres >/dev/null
@@ -44,6 +45,7 @@ events {}
 http {
     access_log off;
     client_body_temp_path $RUN/body;
+    client_body_buffer_size 4m;
     fastcgi_temp_path $RUN/fastcgi;
     include /etc/nginx/mime.types;
     server {

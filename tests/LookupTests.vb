@@ -1,0 +1,42 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Opening the page and looking up an admitted patient.</summary>
+Public Class LookupTests
+    Public Sub New()
+        PageSession.Seed()
+    End Sub
+
+    <Fact>
+    Public Sub OpenShowsTheForm()
+        Dim page As New PageSession()
+        For Each id As String In {"txtPatientID", "btnRoomRent", "btnService", "btnVisit", "btnSurgery", "btnPharm", "btnBill"}
+            Assert.Contains("id=""" & id & """", page.Html)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LookupFillsThePatientAndItsPackages()
+        Dim page As New PageSession()
+        page.AsyncPost("btnPatientSearch", "txtPatientID", "P001")
+        Assert.Equal({"Mr", "John Smith", "12 Lake Road", "Flat 3", "Kochi", "Kerala", "Dr Rao", "IP001", "01/11/2026", "101", "Deluxe"},
+                     {"txtSalutation", "txtName", "txtAddress1", "txtAddress2", "txtAddress3", "txtAddress4", "txtDocAdmitted", "txtIpno",
+                      "txtAdmissionDate", "txtBed", "txtRoomCategory"}.Select(Function(id) page.Value(id)))
+        Assert.Matches("^\d+ Y$", page.Value("txtAge"))
+        Assert.Equal({"Knee Replacement", "Dialysis"}, Regex.Matches(page.Html, "hidPkcdesc_\d+"" type=""hidden"" value=""([^""]*)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+        Assert.Matches("hidStdate[^>]*value=""01/11/2026""[\s\S]*hidDuration[^>]*value=""5""[\s\S]*hidEndDate[^>]*value=""05/11/2026""[\s\S]*50000\.00", page.Html)
+    End Sub
+
+    <Theory>
+    <InlineData("P002", "ShowError('Warning() ','Outstanding dues');")>
+    <InlineData("P003", "ShowError('Warning','Patient is not marked for Package');")>
+    <InlineData("P004", "ShowError('Warning','Patient already billed');")>
+    <InlineData("P005", "ShowError('Warning','Patient not discharged');")>
+    Public Sub RefusalsShowTheirMessageAndClearTheForm(ByVal patient As String, ByVal script As String)
+        Dim page As New PageSession()
+        page.Post("txtPatientID", "P001", "btnPatientSearch", "x")
+        page.AsyncPost("btnPatientSearch", "txtPatientID", patient)
+        Assert.Contains(script, page.Html)
+        Assert.Equal("", page.Value("txtName") & page.Value("txtPatientID") & page.Value("txtIpno"))
+        Assert.DoesNotContain("hidPkcdesc", page.Html)
+    End Sub
+End Class
