@@ -15,6 +15,16 @@ Public Class LookupTests
     End Sub
 
     <Fact>
+    Public Sub PageCarriesItsMarkupAndScript()
+        Dim page As New PageSession()
+        Assert.Matches("function ShowError\(type, message\)[\s\S]*function ExcludeItemDetails\(\)", page.Html)
+        Assert.Matches("<label for=""txtPatientID"">Patient ID</label></td><td colspan=""2"">\s*<input name=""txtPatientID""", page.Html)
+        page.LoadPackage()
+        Assert.Matches("<th[^>]*>Package</th>[\s\S]*</thead>\s*<tbody>\s*<tr>\s*<td>\s*<label id=""lblSlNo""", page.Html)
+        Assert.Matches("<th[^>]*>Rent</th>[\s\S]*title=""Include in package""><input name=""rptRomDetl\$ctl00\$chkRomInclude""", page.Html)
+    End Sub
+
+    <Fact>
     Public Sub LookupFillsThePatientAndItsPackages()
         Dim page As New PageSession()
         page.AsyncPost("btnPatientSearch", "txtPatientID", "P001")
@@ -37,6 +47,6 @@ Public Class LookupTests
         page.AsyncPost("btnPatientSearch", "txtPatientID", patient)
         Assert.Contains(script, page.Html)
         Assert.Equal("", page.Value("txtName") & page.Value("txtPatientID") & page.Value("txtIpno"))
-        Assert.DoesNotContain("hidPkcdesc", page.Html)
+        Assert.DoesNotContain("_hidPkcdesc", page.Html)
     End Sub
 End Class

@@ -34,8 +34,8 @@ Public Class SaveTests
         page.LoadPackage()
         page.Post("btClear", "x")
         Assert.Equal("", String.Concat({"txtPatientID", "txtName", "txtIpno", "txtPackname", "txtAmount", "txtAppAmount"}.Select(Function(id) page.Value(id))))
-        Assert.DoesNotContain("rwSelected", page.Html)
-        Assert.DoesNotContain("hidPkcdesc", page.Html)
+        Assert.DoesNotContain("_rwSelected", page.Html)
+        Assert.DoesNotContain("_hidPkcdesc", page.Html)
     End Sub
 
     <Fact>
