@@ -49,22 +49,25 @@ Public Class PageSession
         Return If(m.Success, WebUtility.HtmlDecode(m.Groups(1).Value), Nothing)
     End Function
 
-    ''' <summary>Posts the form with these changes; a value of Nothing leaves the field out.</summary>
-    Public Function Post(ByVal ParamArray changes As String()) As String
+    ''' <summary>The form's fields with these name/value changes; a value of Nothing leaves the field out.</summary>
+    Private Function Changed(ByVal changes As String()) As Dictionary(Of String, String)
         Dim form As Dictionary(Of String, String) = Fields()
         For i As Integer = 0 To changes.Length - 1 Step 2
             If changes(i + 1) Is Nothing Then form.Remove(changes(i)) Else form(changes(i)) = changes(i + 1)
         Next
+        Return form
+    End Function
+
+    ''' <summary>Posts the form with these changes.</summary>
+    Public Function Post(ByVal ParamArray changes As String()) As String
+        Dim form As Dictionary(Of String, String) = Changed(changes)
         Html = _client.PostAsync(Url, New FormUrlEncodedContent(form)).Result.Content.ReadAsStringAsync().Result
         Return Html
     End Function
 
     ''' <summary>The UpdatePanel's partial postback of a button, as the page's script manager sends it; Html holds its answer.</summary>
     Public Function AsyncPost(ByVal button As String, ByVal ParamArray changes As String()) As String
-        Dim form As Dictionary(Of String, String) = Fields()
-        For i As Integer = 0 To changes.Length - 1 Step 2
-            form(changes(i)) = changes(i + 1)
-        Next
+        Dim form As Dictionary(Of String, String) = Changed(changes)
         form(button) = "x"
         form("ScriptManger1") = "UpdatePanel1|" & button
         form("__ASYNCPOST") = "true"
