@@ -12,6 +12,11 @@ Public Class LookupTests
         For Each id As String In {"txtPatientID", "btnRoomRent", "btnService", "btnVisit", "btnSurgery", "btnPharm", "btnBill"}
             Assert.Contains("id=""" & id & """", page.Html)
         Next
+        Using client As New HttpClient()
+            For Each image As String In {"../Img/26.png", "../img/Maximize16.png", "../Img/whiteclose.png", "../Img/favicon.ico"}
+                Assert.Equal(200, CInt(client.GetAsync(New Uri(New Uri(PageSession.Url), image)).Result.StatusCode))
+            Next
+        End Using
     End Sub
 
     <Fact>
