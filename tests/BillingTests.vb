@@ -1,9 +1,5 @@
 ''' <summary>Loading a package's billing, switching sections and showing excluded items only.</summary>
 Public Class BillingTests
-    Public Sub New()
-        PageSession.Seed()
-    End Sub
-
     Private Shared Function Loaded(Optional ByVal sql As String = "") As PageSession
         PageSession.Seed(sql)
         Dim page As New PageSession()
@@ -55,6 +51,7 @@ Public Class BillingTests
 
     <Fact>
     Public Sub SectionsNeedAPackage()
+        PageSession.Seed()
         Dim page As New PageSession()
         page.Post("txtPatientID", "P001", "btnPatientSearch", "x")
         For Each button As String In {"btnGetDetails", "btnExcludeItem"}
