@@ -289,6 +289,7 @@ Partial Public Class IP_IpPackageBilling
                 _genFun.RunScript(Me, "ShowError('Warning','" & msg & "');", True)
             End If
         Catch ex As Exception
+            _genFun.RunScript(Me, "ShowError('Warning','Failed to Save');", True)
             _genFun.AddToLogFile("Method : " & MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub

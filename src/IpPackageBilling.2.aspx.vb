@@ -34,7 +34,7 @@ Partial Class IP_IpPackageBilling
         Dim ipDischarge As IpDischargeBillBLL
         Try
             ' This only covers a "pkCode" key whose value is Nothing. If the key is missing, Item
-            ' throws, and the Catch returns Nothing.
+            ' throws, and the Catch returns its message.
             If IsNothing(paramData.Item("pkCode")) = False Then
                 ipDischarge = New IpDischargeBillBLL
                 d = ipDischarge.GetPackageDataDetails(paramData.Item("pkCode").ToString())
@@ -48,7 +48,7 @@ Partial Class IP_IpPackageBilling
                         ' numbering restarts. For example, three room rows and then two visit rows
                         ' are numbered 1, 2, 3 and then 1, 2.
                         If NewType <> oldType Then
-                            str.AppendLine("</tbody></table>")
+                            If i > 0 Then str.AppendLine("</tbody></table>")
                             sno = 1
                             If NewType = "Room Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -160,11 +160,9 @@ Partial Class IP_IpPackageBilling
             End If
             Return output
         Catch ex As Exception
-            ' Whatever is added here, the caller receives Nothing after an exception, not this
-            ' dictionary.
             output.Add("success", "No Doctor details found..")
             genfun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return output
         End Try
     End Function
 

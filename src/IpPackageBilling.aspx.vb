@@ -160,6 +160,7 @@ Partial Class IP_IpPackageBilling
                         TotDiscount = 0
                         taxamt = 0
                         totroomdiscountamt = 0
+                        totroomtax = 0
                         ' Each pass builds one display row for this room. When a pass uses up the
                         ' package days for the room type it sets moveNext, and the loop runs once
                         ' more to add a row for the days left over. So one occupancy can become a
@@ -247,14 +248,15 @@ Partial Class IP_IpPackageBilling
                             End If
 
                             Datediffdays = Math.Floor(DateDiff(DateInterval.Day, Convert.ToDateTime(TimeOccupDate).Date, Convert.ToDateTime(EdatesinglebbyOut).Date))
-                            TotHours = Math.Floor((DateDiff(DateInterval.Day, Convert.ToDateTime(TimeOccupDate), Convert.ToDateTime(EdatesinglebbyOut)) * 24 * 60 * 60) / 3600)
-                            Timediffmin = (DateDiff(DateInterval.Day, Convert.ToDateTime(TimeOccupDate), Convert.ToDateTime(EdatesinglebbyOut)) * 24 * 60 * 60) / 3600 Mod 1
-                            Timediffhr = Math.Round((DateDiff(DateInterval.Day, Convert.ToDateTime(TimeOccupDate), Convert.ToDateTime(EdatesinglebbyOut)) * 24 * 60 * 60) / 3600 / 24)
+                            TotHours = Math.Floor(((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600)
+                            Timediffmin = ((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600 Mod 24
+                            Timediffhr = Math.Round(((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600 / 24)
 
                             roomcons = objApprox.GetRoomTypeCalc(Roomrentdtl.Rows(j)("bd_code"))
                             decSingleBypercentage = 0
+                            ' Timediffmin holds the hours of the stay past its whole days.
                             If roomcons = "Y" Then
-                                If TimeSpan.Parse(Timediffmin).Hours <= 12 And TimeSpan.Parse(Timediffmin).Minutes <> 0 Then
+                                If TimeSpan.FromHours(Timediffmin).Hours <= 12 And TimeSpan.FromHours(Timediffmin).Minutes <> 0 Then
                                     bedVal = 0.5
                                     roomdays = Convert.ToDouble(roomdays) + bedVal
                                 End If
@@ -400,6 +402,9 @@ Partial Class IP_IpPackageBilling
                                         recoveryamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.coperc) / 100
                                         diffamountroom = roomrentdiscountamount - discountamt
                                     End If
+                                    ' The room type's tax rate, on the amount after discount when
+                                    ' its tax is on net.
+                                    RoomTax = IIf(objDischarge.Taxonnet = "Y", diffamountroom, roomrentdiscountamount) * taxperc / 100
                                     totalroomtax = totalroomtax + RoomTax
                                     totroomtax = totroomtax + RoomTax
                                     ' totroomdiscountamt is cleared per room, not per pass, so a
@@ -605,6 +610,8 @@ Partial Class IP_IpPackageBilling
                 If dt.Rows.Count > 0 Then
                     For g = 0 To dt.Rows.Count - 1
                         drow = dtVstDetl.NewRow()
+                        ' Each visit counts as one unit.
+                        serv_count = 1
                         ' Visit and surgery rows are numbered from the bill loop index, not
                         ' s_NoOfRows.
                         drow("Slno") = g + 1
@@ -631,7 +638,7 @@ Partial Class IP_IpPackageBilling
                                 If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count > 0 Then
                                     If serv_count > gen_count Then
                                     Else
-                                        dtPackage.Rows(pcount)("Qty") = 0
+                                        dtPackage.Rows(pcount)("Qty") = gen_count - serv_count
                                         dtPackage.AcceptChanges()
                                     End If
                                     newsvcbill = True
@@ -879,6 +886,7 @@ Partial Class IP_IpPackageBilling
                 If dt.Rows.Count > 0 Then
                     For g = 0 To dt.Rows.Count - 1
                         drow = dtPhbDetl.NewRow()
+                        serv_count = CInt(Val(dt.Rows(g)("Qty")))
                         drow("Slno") = s_NoOfRows + 1
                         drow("BillDate") = dt.Rows(g)("Billdate")
                         drow("BillNo") = dt.Rows(g)("Billno")

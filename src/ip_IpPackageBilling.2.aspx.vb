@@ -72,9 +72,11 @@ Partial Class IP_IpPackageBilling
                     hidInsslno.Value = _dtPateint.Rows(0).Item("Ins_Slno").ToString
                     Dim _dtCopayBased As DataTable
                     _dtCopayBased = _bllIpDischargeBill.GetPatientInsurance(hidIpno.Value, Session("HoCode").ToString())
-                    ' With no insurance row, hidCopaybased keeps whatever value it held before.
+                    ' With no insurance row, hidCopaybased is cleared.
                     If _dtCopayBased.Rows.Count > 0 Then
                         hidCopaybased.Value = IIf(IsDBNull(_dtCopayBased.Rows(0).Item("Ip_Coperbasedon")), "", _dtCopayBased.Rows(0).Item("Ip_Coperbasedon"))
+                    Else
+                        hidCopaybased.Value = ""
                     End If
                     ' The package list is bound only after every check has passed.
                     BindPackage()
@@ -102,9 +104,12 @@ Partial Class IP_IpPackageBilling
             _bllIpDischargeBill = New Cylaza.Mediware.CAS.Domain.IpDischargeBillBLL
             _dt.Clear()
             _dt = _bllIpDischargeBill.GetPatientPackageDetails(hidIpno.Value, "", "", "")
-            ' An empty result leaves the repeater's previous binding in place.
+            ' An empty result clears the repeater's previous binding.
             If _dt.Rows.Count > 0 Then
                 rptPackage.DataSource = _dt
+                rptPackage.DataBind()
+            Else
+                rptPackage.DataSource = Nothing
                 rptPackage.DataBind()
             End If
         Catch ex As Exception

@@ -63,18 +63,25 @@ Public Class BillingTests
     <Fact>
     Public Sub LinesMatchWithinThePackageDatesWhileQuotaLasts()
         ' S1 (3 billed) uses up the quota of 2; S3 falls inside the dates but finds none left, S2
-        ' falls after the package's end.
-        Dim page As PageSession = Loaded("INSERT INTO bill_line (ipno, category, bill_no, bill_slno, bill_date, item_code, item_name, qty, rate) " &
-                                         "VALUES ('IP001', 'SVR', 'S-3', 'S3', '2026-11-03', 'S100', 'Physiotherapy', 1, 250);")
+        ' falls after the package's end. Each visit draws one from a quota of 2.
+        Dim page As PageSession = Loaded("INSERT INTO bill_line (ipno, category, bill_no, bill_slno, bill_date, item_code, item_name, qty, rate, gross, net) " &
+                                         "VALUES ('IP001', 'SVR', 'S-3', 'S3', '2026-11-03', 'S100', 'Physiotherapy', 1, 250, 0, 0), " &
+                                         "('IP001', 'VST', 'V-2', 'V2', '2026-11-03', 'V1', 'Consultation', 1, 0, 500, 500), " &
+                                         "('IP001', 'VST', 'V-3', 'V3', '2026-11-04', 'V1', 'Consultation', 1, 0, 500, 500); " &
+                                         "UPDATE package_line SET qty = 2 WHERE pk_code = 'PK1' AND category = 'VST';")
         Assert.Equal({"S1:True", "S3:False", "S2:False"}, page.Rows("rptSvcDetl").Select(Function(r) r.Values("hidBillslno") & ":" & r.Ticked))
+        Assert.Equal({"V1:True", "V2:True", "V3:False"}, page.Rows("rptVstDetl").Select(Function(r) r.Values("hidBillslno") & ":" & r.Ticked))
     End Sub
 
     <Theory>
-    <InlineData("15:00", "3", "3")>
-    <InlineData("11:30", "3", "2")>
-    Public Sub LongerStaySplitsIntoCoveredAndLeftOverDays(ByVal releaseTime As String, ByVal covered As String, ByVal leftOver As String)
-        ' Released after occupancy time plus the 2 grace hours, the stay counts an extra day.
-        Dim page As PageSession = Loaded("UPDATE room_occupancy SET rmd_relesedate = '2026-11-06 " & releaseTime & "' WHERE rm_slno = 1;")
+    <InlineData("15:00", "N", "3", "3")>
+    <InlineData("11:30", "N", "3", "2")>
+    <InlineData("11:30", "Y", "3", "3")>
+    Public Sub LongerStaySplitsIntoCoveredAndLeftOverDays(ByVal releaseTime As String, ByVal typeCalc As String, ByVal covered As String, ByVal leftOver As String)
+        ' Released after occupancy time plus the 2 grace hours, the stay counts an extra day. A bed
+        ' with type calculation "Y" adds half a day for 1:30 hours past whole days: 5.5 rounds to 6.
+        Dim page As PageSession = Loaded("UPDATE room_occupancy SET rmd_relesedate = '2026-11-06 " & releaseTime & "' WHERE rm_slno = 1; " &
+                                         "UPDATE bed SET bdc_typecalc = '" & typeCalc & "' WHERE bd_code = 'B1';")
         Dim rows As List(Of GridRow) = page.Rows("rptRomDetl")
         Assert.Equal({covered, "E", "T", "True"}, {rows(0).Cells(6), rows(0).Values("hidAddrow"), rows(0).Values("hidReleasetype"), rows(0).Ticked.ToString()})
         Assert.Equal({leftOver, "N", "D", "False"}, {rows(1).Cells(6), rows(1).Values("hidAddrow"), rows(1).Values("hidReleasetype"), rows(1).Ticked.ToString()})

@@ -41,6 +41,20 @@ Public Class LookupTests
         Assert.Matches("hidStdate[^>]*value=""01/11/2026""[\s\S]*hidDuration[^>]*value=""5""[\s\S]*hidEndDate[^>]*value=""05/11/2026""[\s\S]*50000\.00", page.Html)
     End Sub
 
+    <Fact>
+    Public Sub NextPatientKeepsNothingOfThePrevious()
+        ' P001 is insured and has packages; P006 has neither.
+        PageSession.Seed("UPDATE admission SET ins_slno = 'INS1', ip_coperbasedon = 'G' WHERE ipno = 'IP001'; " &
+                         "INSERT INTO patient (ptno, ptc_ptname) VALUES ('P006', 'no insurance'); " &
+                         "INSERT INTO admission (ipno, ptno, ho_code, ipd_date, bd_code, status) VALUES ('IP006', 'P006', 'H1', '2026-11-01 10:00', 'B2', 'D');")
+        Dim page As New PageSession()
+        page.Post("txtPatientID", "P001", "btnPatientSearch", "x")
+        Assert.Equal("G", page.Value("hidCopaybased"))
+        page.Post("txtPatientID", "P006", "btnPatientSearch", "x")
+        Assert.Equal({"IP006", ""}, {page.Value("txtIpno"), page.Value("hidCopaybased")})
+        Assert.DoesNotContain("_hidPkcdesc", page.Html)
+    End Sub
+
     <Theory>
     <InlineData("P002", "ShowError('Warning() ','Outstanding dues');")>
     <InlineData("P003", "ShowError('Warning','Patient is not marked for Package');")>
