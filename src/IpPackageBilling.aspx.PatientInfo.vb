@@ -14,9 +14,8 @@ Partial Class IP_IpPackageBilling
     ''' </summary>
     Public Sub LoadPatientInfo()
         Try
-            Dim _dt As New DataTable
             Dim bllBilling As BillingBLL
-            Dim _dtPateint As DataTable
+            Dim _dtPatient As DataTable
             Dim _Adminstatus, _Msg As String
             Dim _bllIpDischargeBill As New IpDischargeBillBLL
             bllBilling = New Cylaza.Mediware.CAS.Domain.BillingBLL()
@@ -27,7 +26,7 @@ Partial Class IP_IpPackageBilling
                 Exit Sub
             End If
 
-            _dtPateint = New DataTable
+            _dtPatient = New DataTable
             _Adminstatus = bllBilling.CheckPatientAdmittedStatus(_pt)
             _Msg = ""
 
@@ -35,41 +34,41 @@ Partial Class IP_IpPackageBilling
             ' is called.
             hidIpno.Value = _bllIpDischargeBill.GET_IPNO(_pt)
             txtIpno.Value = hidIpno.Value
-            _dtPateint = _bllIpDischargeBill.GET_IPADMISDATA(hidIpno.Value, Session("HoCode").ToString())
+            _dtPatient = _bllIpDischargeBill.GET_IPADMISDATA(hidIpno.Value, Session("HoCode").ToString())
             ' No admission row for the IP number is reported as "not discharged".
-            If _dtPateint.Rows.Count > 0 Then
+            If _dtPatient.Rows.Count > 0 Then
                 ' A null DMC_SLNO is the only path that fills the form. Any value there is
                 ' reported as already billed.
-                If IsDBNull(_dtPateint.Rows(0).Item("DMC_SLNO")) Then
+                If IsDBNull(_dtPatient.Rows(0).Item("DMC_SLNO")) Then
                     ' Only an exact "N" rejects the patient. Any other status value carries on to
                     ' fill the form.
-                    If _dtPateint.Rows(0).Item("Pkc_Status") = "N" Then
+                    If _dtPatient.Rows(0).Item("Pkc_Status") = "N" Then
                         _genFun.RunScript(Me, "ShowError('Warning','Patient is not marked for Package');", False)
                         ClearData()
                         txtPatientID.Focus()
                         Exit Sub
                     End If
 
-                    txtSalutation.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Salutn").ToString), "", _dtPateint.Rows(0).Item("Salutn").ToString)
-                    txtName.Value = StrConv(_dtPateint.Rows(0).Item("Ptc_Ptname").ToString, VbStrConv.ProperCase)
+                    txtSalutation.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Salutn").ToString), "", _dtPatient.Rows(0).Item("Salutn").ToString)
+                    txtName.Value = StrConv(_dtPatient.Rows(0).Item("Ptc_Ptname").ToString, VbStrConv.ProperCase)
 
-                    txtAddress1.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Ptc_Loadd1").ToString), "", _dtPateint.Rows(0).Item("Ptc_Loadd1").ToString)
-                    txtAddress2.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Ptc_Loadd2").ToString), "", _dtPateint.Rows(0).Item("Ptc_Loadd2").ToString)
-                    txtAddress3.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Ptc_Loadd3").ToString), "", _dtPateint.Rows(0).Item("Ptc_Loadd3").ToString)
-                    txtAddress4.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Ptc_Loadd4").ToString), "", _dtPateint.Rows(0).Item("Ptc_Loadd4").ToString)
-                    txtAge.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Age").ToString), "", _dtPateint.Rows(0).Item("Age").ToString)
-                    txtBed.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Bedno").ToString), "", _dtPateint.Rows(0).Item("Bedno").ToString)
-                    txtDocAdmitted.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Docname").ToString), "", _dtPateint.Rows(0).Item("Docname").ToString)
-                    txtRoomCategory.Value = IIf(IsDBNull(_dtPateint.Rows(0).Item("Rmcatg").ToString), "", _dtPateint.Rows(0).Item("Rmcatg").ToString)
+                    txtAddress1.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Ptc_Loadd1").ToString), "", _dtPatient.Rows(0).Item("Ptc_Loadd1").ToString)
+                    txtAddress2.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Ptc_Loadd2").ToString), "", _dtPatient.Rows(0).Item("Ptc_Loadd2").ToString)
+                    txtAddress3.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Ptc_Loadd3").ToString), "", _dtPatient.Rows(0).Item("Ptc_Loadd3").ToString)
+                    txtAddress4.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Ptc_Loadd4").ToString), "", _dtPatient.Rows(0).Item("Ptc_Loadd4").ToString)
+                    txtAge.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Age").ToString), "", _dtPatient.Rows(0).Item("Age").ToString)
+                    txtBed.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Bedno").ToString), "", _dtPatient.Rows(0).Item("Bedno").ToString)
+                    txtDocAdmitted.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Docname").ToString), "", _dtPatient.Rows(0).Item("Docname").ToString)
+                    txtRoomCategory.Value = IIf(IsDBNull(_dtPatient.Rows(0).Item("Rmcatg").ToString), "", _dtPatient.Rows(0).Item("Rmcatg").ToString)
 
                     ' A null date comes back from ToString as "", so CDate only sees non-empty
                     ' values. The date is shown as dd/MM/yyyy.
-                    If _dtPateint.Rows(0).Item("Ipd_Date").ToString = "" Then
+                    If _dtPatient.Rows(0).Item("Ipd_Date").ToString = "" Then
                         txtAdmissionDate.Value = ""
                     Else
-                        txtAdmissionDate.Value = _genFun.GetDateString(CDate(_dtPateint.Rows(0).Item("Ipd_Date")), "dd/MM/yyyy")
+                        txtAdmissionDate.Value = _genFun.GetDateString(CDate(_dtPatient.Rows(0).Item("Ipd_Date")), "dd/MM/yyyy")
                     End If
-                    hidInsslno.Value = _dtPateint.Rows(0).Item("Ins_Slno").ToString
+                    hidInsslno.Value = _dtPatient.Rows(0).Item("Ins_Slno").ToString
                     Dim _dtCopayBased As DataTable
                     _dtCopayBased = _bllIpDischargeBill.GetPatientInsurance(hidIpno.Value, Session("HoCode").ToString())
                     ' With no insurance row, hidCopaybased is cleared.

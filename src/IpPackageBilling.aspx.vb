@@ -49,7 +49,6 @@ Partial Public Class IP_IpPackageBilling
                 Return True
             End If
         Catch ex As Exception
-            Dim objGenFun As GenFunction = New GenFunction
             _genFun.AddToLogFile("Method : " & MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
@@ -125,8 +124,6 @@ Partial Public Class IP_IpPackageBilling
             End If
             Dim patientPackageList As List(Of PatientPackageBillDto)
             patientPackageList = New List(Of PatientPackageBillDto)
-            Dim lstPkgAmt As List(Of PatientPackageBillDto)
-            lstPkgAmt = New List(Of PatientPackageBillDto)
             Dim Ipno As String = hidIpno.Value
             Dim reason As String = hidReason.Value
             Dim totalamt As Double = FormatNumber(hidTotAmount.Value, decCount, , , False)
