@@ -24,13 +24,12 @@ Partial Class IP_IpPackageBilling
     ''' </summary>
     <WebMethod()> _
     Public Shared Function GetPackageDetails(ByVal paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
-        Dim opBillBLL As New OPBillBLL
         Dim output As New Dictionary(Of String, String)
         Dim str As New StringBuilder
         Dim d As New DataTable
         Dim genfun As New GenFunction
         Dim sno As Int32 = 1
-        Dim oldType As String, NewType As String, hidClass As String
+        Dim oldType As String, NewType As String, tableLayout As Integer
         Dim ipDischarge As IpDischargeBillBLL
         Try
             ' This only covers a "pkCode" key whose value is Nothing. If the key is missing, Item
@@ -43,7 +42,7 @@ Partial Class IP_IpPackageBilling
                         ' A DBNull or empty Type becomes "". On the first row oldType is still
                         ' Nothing, which VB treats as equal to "", so an empty first Type does not
                         ' start a table.
-                        NewType = CType(IIf(d.Rows(i).Item("Type").ToString() <> "", d.Rows(i).Item("Type").ToString(), ""), String)
+                        NewType = d.Rows(i).Item("Type").ToString()
                         ' On every group change, the previous group's table is closed and
                         ' numbering restarts. For example, three room rows and then two visit rows
                         ' are numbered 1, 2, 3 and then 1, 2.
@@ -59,7 +58,7 @@ Partial Class IP_IpPackageBilling
                                 ' so it is written without encoding. Every data column below is
                                 ' HTML-encoded.
                                 str.AppendLine("<tr><td class='TAL W2' colspan='4'>" + NewType + "</td></tr>")
-                                hidClass = 1
+                                tableLayout = 1
                             End If
                             If NewType = "Visit Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -67,7 +66,7 @@ Partial Class IP_IpPackageBilling
                                 str.AppendLine("<th class='TAL W2'>No of Visit</th>")
                                 str.AppendLine("</thead><tbody>")
                                 str.AppendLine("<tr><td class='TAL W2' colspan='3'>" + NewType + "</td></tr>")
-                                hidClass = 2
+                                tableLayout = 2
                             End If
                             If NewType = "Surgery Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -75,7 +74,7 @@ Partial Class IP_IpPackageBilling
                                 str.AppendLine("<th class='TAL W2'>Qty</th>")
                                 str.AppendLine("</thead><tbody>")
                                 str.AppendLine("<tr><td class='TAL W2' colspan='3'>" + NewType + "</td></tr>")
-                                hidClass = 3
+                                tableLayout = 3
                             End If
                             If NewType = "Service Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -83,7 +82,7 @@ Partial Class IP_IpPackageBilling
                                 str.AppendLine("<th class='TAL W2'>Qty</th>")
                                 str.AppendLine("</thead><tbody>")
                                 str.AppendLine("<tr><td class='TAL W2' colspan='3'>" + NewType + "</td></tr>")
-                                hidClass = 4
+                                tableLayout = 4
                             End If
                             If NewType = "Billing Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -92,7 +91,7 @@ Partial Class IP_IpPackageBilling
                                 str.AppendLine("<th class='TAL W2'>Include</th>")
                                 str.AppendLine("</thead><tbody>")
                                 str.AppendLine("<tr><td class='TAL W2' colspan='4'>" + NewType + "</td></tr>")
-                                hidClass = 5
+                                tableLayout = 5
                             End If
                             If NewType = "Pharmacy Details" Then
                                 str.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
@@ -101,44 +100,44 @@ Partial Class IP_IpPackageBilling
                                 str.AppendLine("<th class='TAL W2'>Include</th>")
                                 str.AppendLine("</thead><tbody>")
                                 str.AppendLine("<tr><td class='TAL W2' colspan='5'>" + NewType + "</td></tr>")
-                                hidClass = 6
+                                tableLayout = 6
                             End If
                         End If
-                        ' hidClass keeps its value from earlier rows. A Type that matches none of
-                        ' the six names is rendered in the previous group's layout. Rows that come
-                        ' before any recognised Type are not written at all, because hidClass is
-                        ' still Nothing.
-                        If hidClass = 1 Then
+                        ' tableLayout keeps its value from earlier rows. A Type that matches none
+                        ' of the six names is rendered in the previous group's layout. Rows that
+                        ' come before any recognised Type are not written at all, because
+                        ' tableLayout is still 0.
+                        If tableLayout = 1 Then
                             str.AppendLine("<tr>")
                             str.AppendLine("<td class='TAL W2'>" + sno.ToString() + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Desc1").ToString() <> "", d.Rows(i).Item("Desc1").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Desc2").ToString() <> "", d.Rows(i).Item("Desc2").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Qty").ToString() <> "", d.Rows(i).Item("Qty").ToString(), ""), String)) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Desc1").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Desc2").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Qty").ToString()) + "</td>")
                             str.AppendLine("</tr>")
-                        ElseIf hidClass = 2 Or hidClass = 3 Or hidClass = 4 Then
+                        ElseIf tableLayout = 2 Or tableLayout = 3 Or tableLayout = 4 Then
                             str.AppendLine("<tr>")
                             str.AppendLine("<td class='TAL W2'>" + sno.ToString() + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Desc1").ToString() <> "", d.Rows(i).Item("Desc1").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Qty").ToString() <> "", d.Rows(i).Item("Qty").ToString(), ""), String)) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Desc1").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Qty").ToString()) + "</td>")
                             str.AppendLine("</tr>")
-                        ElseIf hidClass = 5 Then
+                        ElseIf tableLayout = 5 Then
                             str.AppendLine("<tr>")
                             str.AppendLine("<td class='TAL W2'>" + sno.ToString() + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Desc1").ToString() <> "", d.Rows(i).Item("Desc1").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Qty").ToString() <> "", d.Rows(i).Item("Qty").ToString(), ""), String)) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Desc1").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Qty").ToString()) + "</td>")
                             ' Only the exact value "N" shows "No". An empty or null Include shows
                             ' "Yes".
-                            str.AppendLine("<td class='TAL W2'>" + CType(IIf(d.Rows(i).Item("Include").ToString() <> "N", "Yes", "No"), String) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + If(d.Rows(i).Item("Include").ToString() <> "N", "Yes", "No") + "</td>")
                             str.AppendLine("</tr>")
-                        ElseIf hidClass = 6 Then
+                        ElseIf tableLayout = 6 Then
                             str.AppendLine("<tr>")
                             str.AppendLine("<td class='TAL W2'>" + sno.ToString() + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Desc1").ToString() <> "", d.Rows(i).Item("Desc1").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Qty").ToString() <> "", d.Rows(i).Item("Qty").ToString(), ""), String)) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Desc1").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Qty").ToString()) + "</td>")
                             ' Only the pharmacy layout has the Loose column, which matches its
                             ' five-column header.
-                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(CType(IIf(d.Rows(i).Item("Loose").ToString() <> "", d.Rows(i).Item("Loose").ToString(), ""), String)) + "</td>")
-                            str.AppendLine("<td class='TAL W2'>" + CType(IIf(d.Rows(i).Item("Include").ToString() <> "N", "Yes", "No"), String) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + System.Web.HttpUtility.HtmlEncode(d.Rows(i).Item("Loose").ToString()) + "</td>")
+                            str.AppendLine("<td class='TAL W2'>" + If(d.Rows(i).Item("Include").ToString() <> "N", "Yes", "No") + "</td>")
                             str.AppendLine("</tr>")
                         End If
                         sno = sno + 1
@@ -146,10 +145,9 @@ Partial Class IP_IpPackageBilling
                     Next
                     ' Closes the last group's table, because no later Type change will close it.
                     str.AppendLine("</tbody></table>")
-                    ' CType(True, String) stores "True". Every other outcome puts message text
-                    ' under the same "success" key, so callers must compare against "True" and not
-                    ' just check that the key exists.
-                    output.Add("success", CType(True, String))
+                    ' Every other outcome puts message text under the same "success" key, so
+                    ' callers must compare against "True" and not just check that the key exists.
+                    output.Add("success", "True")
                     output.Add("Detail", str.ToString())
                 Else
                     ' An empty result and a null pkCode both report the same message.
