@@ -116,17 +116,15 @@ Partial Public Class IP_IpPackageBilling
 
     ''' <summary>
     ''' A new page object is built for every request, so each request also gets its own instance of
-    ''' these two helpers. Nothing stored in them lasts between postbacks.
+    ''' this helper. Nothing stored in it lasts between postbacks.
     ''' </summary>
-    Dim _ipAdmissionBll As New Cylaza.Mediware.CAS.Domain.IPAdmissionBLL
     Dim _genFun As New GenFunction
     ''' <summary>
     ''' An instance field like this is reset to 0 on every request, because each request gets a new
     ''' page object. A count that must survive a postback has to be kept in a hidden field or view
-    ''' state. Shadows hides any base-class member with the same name whenever the page is reached
-    ''' through this type.
+    ''' state.
     ''' </summary>
-    Public Shadows decCount As Integer
+    Public decCount As Integer
 
     ''' <summary>
     ''' The page framework creates the page through a parameterless constructor. Keep an accessible

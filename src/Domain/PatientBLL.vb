@@ -13,10 +13,4 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return Db.Query("SELECT ptc_blockmsg AS descr FROM patient WHERE ptno = @p0 AND ptc_blockmsg <> ''", ptNo)
         End Function
     End Class
-
-    Public Class OPBillBLL
-    End Class
-
-    Public Class IPAdmissionBLL
-    End Class
 End Namespace
