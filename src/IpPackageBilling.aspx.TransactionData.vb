@@ -19,7 +19,7 @@ Partial Class IP_IpPackageBilling
             Dim objApprox As New ApproximateBLL
             Dim dt As DataTable = New DataTable
             Dim dtPackage As DataTable = New DataTable
-            Dim SDAte1 As Date
+            Dim PkStdate As Date
             Dim drow As DataRow
             Dim newsvcbill As Boolean
             Dim moveNext As Boolean
@@ -27,9 +27,9 @@ Partial Class IP_IpPackageBilling
             Dim taxamt As Double
             Dim stdate As String
             Dim enddate As String
-            Dim dumstr1 As String = ""
+            Dim rowPkcode As String = ""
             Dim pkstr As String = hidPkcode.Value
-            Dim bedcat As String
+            Dim billdate As String
             Dim bedVal As Double
             Dim Amount As Double
             Dim totalAmt As Double = 0
@@ -74,20 +74,20 @@ Partial Class IP_IpPackageBilling
                 Dim Roomrentdtl As DataTable
                 Dim baserenthr As String
                 Dim halfdayflag As String
-                Dim EdatesinglebbyOut As Date
+                Dim TimeReleaseDate As Date
                 Dim TimeOccupDate As Date
-                Dim StdatesinglebyOut As TimeSpan
-                Dim Time As TimeSpan
+                Dim GraceTime As TimeSpan
+                Dim ReleaseTime As TimeSpan
                 Dim TotHours As Double
                 Dim decSingleBypercentage As Decimal
                 Dim BaseHourcalctype As String
                 Dim totalrentamount As Double
                 Dim Roomrentamountdetls As DataTable
-                Dim strRommrentamount As String
+                Dim strRoomrentamount As String
                 Dim roomdays As String
                 Dim Datediffdays As Decimal
-                Dim Timediffhr As Double
-                Dim Timediffmin As Double
+                Dim RoundedDays As Double
+                Dim ExtraHours As Double
                 Dim roomcons As String
                 Dim RoomTax As Double
                 Dim totroomdiscountamt As Double
@@ -110,12 +110,12 @@ Partial Class IP_IpPackageBilling
                 End If
 
                 Dim dtrmdiscount As DataTable = New DataTable
-                Dim rommrentamount As Decimal = 0
+                Dim roomrentamount As Decimal = 0
                 Dim totnet As Decimal = 0
                 Dim totaltax As Decimal = 0
                 Dim totSinglebypercentage As Decimal = 0
                 Dim totrent As Decimal = 0
-                Dim Roomdiscountamont As Decimal = 0
+                Dim Roomdiscountamount As Decimal = 0
                 Dim totalroomtax As Double = 0.0
                 Dim totroomtax As Double = 0.0
 
@@ -183,7 +183,7 @@ Partial Class IP_IpPackageBilling
                             dtrmdiscount = ipbillbll.GetRMDiscount(Roomrentdtl.Rows(j)("Rm_Slno").ToString(), hidIpno.Value)
                             If dtrmdiscount.Rows.Count > 0 Then
                                 For d = 0 To dtrmdiscount.Rows.Count - 1
-                                    TotDiscount = TotDiscount + Convert.ToDouble(rommrentamount * Convert.ToDecimal(dtrmdiscount.Rows(d)("rdn_discountper").ToString()) / 100)
+                                    TotDiscount = TotDiscount + Convert.ToDouble(roomrentamount * Convert.ToDecimal(dtrmdiscount.Rows(d)("rdn_discountper").ToString()) / 100)
                                 Next
                             End If
                             ' An empty base hour becomes "0", so the later parse has a value.
@@ -194,11 +194,11 @@ Partial Class IP_IpPackageBilling
                             ' Both ends are parsed with time of day, which the grace-hour rule
                             ' needs.
                             _genFun.ConvertToDate(drow("Rmd_Occupdate"), TimeOccupDate, "dd/MM/yyyy hh:mm:ss tt")
-                            _genFun.ConvertToDate(drow("Rmd_Relesedate"), EdatesinglebbyOut, "dd/MM/yyyy hh:mm:ss tt")
-                            strRommrentamount = ""
+                            _genFun.ConvertToDate(drow("Rmd_Relesedate"), TimeReleaseDate, "dd/MM/yyyy hh:mm:ss tt")
+                            strRoomrentamount = ""
                             ' Rent and day count come back as strings; later arithmetic on
                             ' roomdays converts them implicitly.
-                            strRommrentamount = ipbillbll.GetPatientRommRentAmount(Roomrentdtl.Rows(j)("RM_SLNO").ToString(), Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString(), hidIpno.Value, Session("HoCode").ToString())
+                            strRoomrentamount = ipbillbll.GetPatientRommRentAmount(Roomrentdtl.Rows(j)("RM_SLNO").ToString(), Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString(), hidIpno.Value, Session("HoCode").ToString())
                             roomdays = ""
                             roomdays = ipbillbll.GetPatientRommRentDays(Roomrentdtl.Rows(j)("RM_SLNO").ToString(), Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString(), hidIpno.Value, Session("HoCode").ToString())
                             BaseHourcalctype = objApprox.GetRoomRentBaseHr().ToString()
@@ -215,11 +215,11 @@ Partial Class IP_IpPackageBilling
                             ' only to the hospital half-day setting "N", release type "D",
                             ' occupied by "P", and a bed not flagged for half-day.
                             If RomHalfDayStr = "N" And Roomrentdtl.Rows(j)("RMC_RELESETYPE").ToString() = "D" And Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString() = "P" And halfdayflag = "N" Then
-                                If Not TimeOccupDate.Date = EdatesinglebbyOut.Date Then
-                                    If TimeOccupDate.TimeOfDay < EdatesinglebbyOut.TimeOfDay Then
-                                        StdatesinglebyOut = TimeOccupDate.AddHours(RomGraceHrStr).TimeOfDay
-                                        Time = EdatesinglebbyOut.TimeOfDay
-                                        If TimeOccupDate.AddHours(RomGraceHrStr).TimeOfDay.Hours < EdatesinglebbyOut.TimeOfDay.Hours Then
+                                If Not TimeOccupDate.Date = TimeReleaseDate.Date Then
+                                    If TimeOccupDate.TimeOfDay < TimeReleaseDate.TimeOfDay Then
+                                        GraceTime = TimeOccupDate.AddHours(RomGraceHrStr).TimeOfDay
+                                        ReleaseTime = TimeReleaseDate.TimeOfDay
+                                        If TimeOccupDate.AddHours(RomGraceHrStr).TimeOfDay.Hours < TimeReleaseDate.TimeOfDay.Hours Then
                                             ' roomdays is a string; adding 1 converts it through
                                             ' Decimal and stores the result back as text.
                                             roomdays = Convert.ToDecimal(roomdays) + 1
@@ -241,22 +241,22 @@ Partial Class IP_IpPackageBilling
                             ' rent hour value. baserenthr was set to "0" above when empty, so the
                             ' second parse always runs.
                             If IsDBNull(Roomrentdtl.Rows(j)("RMD_RELESEDATE")) Then
-                                EdatesinglebbyOut = objApprox.GetRommRentBaseHour()
+                                TimeReleaseDate = objApprox.GetRommRentBaseHour()
                                 If Not baserenthr = "" Then
-                                    _genFun.ConvertToDate(baserenthr, EdatesinglebbyOut, "dd/MM/yyyy hh:mm:ss tt")
+                                    _genFun.ConvertToDate(baserenthr, TimeReleaseDate, "dd/MM/yyyy hh:mm:ss tt")
                                 End If
                             End If
 
-                            Datediffdays = Math.Floor(DateDiff(DateInterval.Day, Convert.ToDateTime(TimeOccupDate).Date, Convert.ToDateTime(EdatesinglebbyOut).Date))
-                            TotHours = Math.Floor(((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600)
-                            Timediffmin = ((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600 Mod 24
-                            Timediffhr = Math.Round(((EdatesinglebbyOut - TimeOccupDate).TotalDays * 24 * 60 * 60) / 3600 / 24)
+                            Datediffdays = Math.Floor(DateDiff(DateInterval.Day, TimeOccupDate.Date, TimeReleaseDate.Date))
+                            TotHours = Math.Floor((TimeReleaseDate - TimeOccupDate).TotalHours)
+                            ExtraHours = (TimeReleaseDate - TimeOccupDate).TotalHours Mod 24
+                            RoundedDays = Math.Round((TimeReleaseDate - TimeOccupDate).TotalDays)
 
                             roomcons = objApprox.GetRoomTypeCalc(Roomrentdtl.Rows(j)("bd_code"))
                             decSingleBypercentage = 0
-                            ' Timediffmin holds the hours of the stay past its whole days.
+                            ' ExtraHours holds the hours of the stay past its whole days.
                             If roomcons = "Y" Then
-                                If TimeSpan.FromHours(Timediffmin).Hours <= 12 And TimeSpan.FromHours(Timediffmin).Minutes <> 0 Then
+                                If TimeSpan.FromHours(ExtraHours).Hours <= 12 And TimeSpan.FromHours(ExtraHours).Minutes <> 0 Then
                                     bedVal = 0.5
                                     roomdays = Convert.ToDouble(roomdays) + bedVal
                                 End If
@@ -267,7 +267,7 @@ Partial Class IP_IpPackageBilling
                             ' from release by those leftover days, so the two rows join end to
                             ' end.
                             If moveNext = True Then
-                                drow("Rmd_Occupdate") = _genFun.GetDateString(EdatesinglebbyOut.AddDays(0 - day), "dd/MM/yyyy hh:mm:ss tt")
+                                drow("Rmd_Occupdate") = _genFun.GetDateString(TimeReleaseDate.AddDays(-day), "dd/MM/yyyy hh:mm:ss tt")
                                 drow("Rmd_Relesedate") = Roomrentdtl.Rows(j)("Rmd_Relesedate").ToString()
                                 moveNext = False
                                 drow("AddRow") = "N"
@@ -285,7 +285,7 @@ Partial Class IP_IpPackageBilling
                             Roomrentamountdetls = New DataTable
                             ' The room serial number is passed wrapped in single quotes, for
                             ' example 12 as '12'.
-                            Roomrentamountdetls = objApprox.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString(), strschemeCondi + Roomrentdtl.Rows(j)("RM_SLNO").ToString + strschemeCondi, Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString, #12:00:00 AM#, #12:00:00 AM#)
+                            Roomrentamountdetls = objApprox.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString(), strschemeCondi + Roomrentdtl.Rows(j)("RM_SLNO").ToString + strschemeCondi, Roomrentdtl.Rows(j)("RMC_OCCUPBY").ToString, Date.MinValue, Date.MinValue)
                             ' When category rows exist, the day rent becomes the sum of their
                             ' amounts and replaces the value from GetPatientRommRentAmount.
                             If Roomrentamountdetls.Rows.Count > 0 Then
@@ -293,19 +293,19 @@ Partial Class IP_IpPackageBilling
                                     totalrentamount = totalrentamount + Convert.ToDouble(Roomrentamountdetls.Rows(r)("rdn_amount").ToString())
                                 Next
 
-                                strRommrentamount = totalrentamount
+                                strRoomrentamount = totalrentamount
                             End If
-                            taxamt = CDbl(rommrentamount.ToString.Trim)
+                            taxamt = CDbl(roomrentamount.ToString.Trim)
                             ' An empty rent becomes "0.00", so the Days × Rent product and the
                             ' later CDbl of the rent do not fail on an empty string.
-                            If strRommrentamount = "" Then
+                            If strRoomrentamount = "" Then
                                 drow("Rent") = "0.00"
-                                strRommrentamount = "0.00"
+                                strRoomrentamount = "0.00"
                             Else
                                 ' FormatNumber with digit grouping off gives "1500.00", not
                                 ' "1,500.00". Val, used on these strings for the totals, stops at
                                 ' a comma and would read 1.
-                                drow("Rent") = FormatNumber(Convert.ToDecimal(strRommrentamount.ToString.Trim), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                                drow("Rent") = FormatNumber(Convert.ToDecimal(strRoomrentamount.ToString.Trim), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                             End If
 
                             ' Cleared after use so the next pass does not add onto this pass's
@@ -314,8 +314,8 @@ Partial Class IP_IpPackageBilling
                             ' A row already saved under another package code skips matching and
                             ' stays with that package. Untagged rows and rows under this package
                             ' are matched only while excludeall holds.
-                            dumstr1 = IIf(IsDBNull(Roomrentdtl.Rows(j)("Pk_Code")), "", Roomrentdtl.Rows(j)("Pk_Code"))
-                            If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                            rowPkcode = IIf(IsDBNull(Roomrentdtl.Rows(j)("Pk_Code")), "", Roomrentdtl.Rows(j)("Pk_Code"))
+                            If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
                                 ' Takes the first package line for the same room type that has
                                 ' quota left, and stops there, so one row draws on one package
                                 ' line. The quota is reduced in dtPackage in memory, so later
@@ -334,7 +334,7 @@ Partial Class IP_IpPackageBilling
                                             dtPackage.Rows(pcount)("Qty") = 0
                                             day = day - gen_count
                                             drow("Rmd_Occupdate") = Roomrentdtl.Rows(j)("Rmd_Occupdate").ToString()
-                                            drow("Rmd_Relesedate") = _genFun.GetDateString(EdatesinglebbyOut.AddDays(0 - day), "dd/MM/yyyy hh:mm:ss tt")
+                                            drow("Rmd_Relesedate") = _genFun.GetDateString(TimeReleaseDate.AddDays(-day), "dd/MM/yyyy hh:mm:ss tt")
                                             drow("Releasetype") = "T"
                                             dtPackage.AcceptChanges()
                                             ' "E" marks the covered part of a split stay; the
@@ -361,19 +361,19 @@ Partial Class IP_IpPackageBilling
                             Roomrentdetls = ipbillbll.GetCategoryWiseDetl(Roomrentdtl.Rows(j)("RM_SLNO"), hidIpno.Value, CStr(drow("RT_CODE")), CStr(drow("OccupBy")), "")
                             If Roomrentdetls.Rows.Count > 0 Then
                                 For r = 0 To Roomrentdetls.Rows.Count - 1
-                                    Dim objDischarge As New RoomRentdetlDto
-                                    objDischarge.rpcscheme = IIf(IsDBNull(Roomrentdetls.Rows(r)("RPC_SCHEME")), Nothing, Roomrentdetls.Rows(r)("RPC_SCHEME"))
-                                    objDischarge.rdnamount = IIf(IsDBNull(Roomrentdetls.Rows(r)("RDN_AMOUNT")), Nothing, Roomrentdetls.Rows(r)("RDN_AMOUNT"))
+                                    Dim objRoomRent As New RoomRentdetlDto
+                                    objRoomRent.rpcscheme = IIf(IsDBNull(Roomrentdetls.Rows(r)("RPC_SCHEME")), Nothing, Roomrentdetls.Rows(r)("RPC_SCHEME"))
+                                    objRoomRent.rdnamount = IIf(IsDBNull(Roomrentdetls.Rows(r)("RDN_AMOUNT")), Nothing, Roomrentdetls.Rows(r)("RDN_AMOUNT"))
 
-                                    objDischarge.discountperc = IIf(IsDBNull(Roomrentdetls.Rows(r)("RDN_DISCOUNTPER")), Nothing, Roomrentdetls.Rows(r)("RDN_DISCOUNTPER"))
-                                    objDischarge.coperc = IIf(IsDBNull(Roomrentdetls.Rows(r)("IP_COPAYMENTOER")), Nothing, Roomrentdetls.Rows(r)("IP_COPAYMENTOER"))
-                                    objDischarge.Taxper = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMN_TAXPER")), Nothing, Roomrentdetls.Rows(r)("RMN_TAXPER"))
-                                    objDischarge.Taxsplitper = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMN_TAXSPLITPER")), Nothing, Roomrentdetls.Rows(r)("RMN_TAXSPLITPER"))
+                                    objRoomRent.discountperc = IIf(IsDBNull(Roomrentdetls.Rows(r)("RDN_DISCOUNTPER")), Nothing, Roomrentdetls.Rows(r)("RDN_DISCOUNTPER"))
+                                    objRoomRent.coperc = IIf(IsDBNull(Roomrentdetls.Rows(r)("IP_COPAYMENTOER")), Nothing, Roomrentdetls.Rows(r)("IP_COPAYMENTOER"))
+                                    objRoomRent.Taxper = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMN_TAXPER")), Nothing, Roomrentdetls.Rows(r)("RMN_TAXPER"))
+                                    objRoomRent.Taxsplitper = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMN_TAXSPLITPER")), Nothing, Roomrentdetls.Rows(r)("RMN_TAXSPLITPER"))
 
-                                    objDischarge.Taxonnet = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMC_TAXONNET")), Nothing, Roomrentdetls.Rows(r)("RMC_TAXONNET"))
+                                    objRoomRent.Taxonnet = IIf(IsDBNull(Roomrentdetls.Rows(r)("RMC_TAXONNET")), Nothing, Roomrentdetls.Rows(r)("RMC_TAXONNET"))
 
-                                    taxperc = Convert.ToDouble(objDischarge.Taxper)
-                                    taxamt = Convert.ToDouble(objDischarge.Taxsplitper)
+                                    taxperc = Convert.ToDouble(objRoomRent.Taxper)
+                                    taxamt = Convert.ToDouble(objRoomRent.Taxsplitper)
 
                                     ' The discount base is roomdays from this pass times the
                                     ' category amount, not the row's Days. Example with base 1000,
@@ -382,29 +382,29 @@ Partial Class IP_IpPackageBilling
                                     ' and recovery 180, taken on the 900 left after discount. "D"
                                     ' takes recovery 200 first, then discount 80 on the 800 left.
                                     ' Without an insurance serial number the "G" figures apply.
-                                    Dim roomrentdiscountamount As Double = Convert.ToDouble(roomdays) * Convert.ToDouble(objDischarge.rdnamount)
+                                    Dim roomrentdiscountamount As Double = Convert.ToDouble(roomdays) * Convert.ToDouble(objRoomRent.rdnamount)
                                     If hidInsslno.Value <> "" Then
                                         If hidCopaybased.Value = "G" Then
-                                            discountamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.discountperc) / 100
-                                            recoveryamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.coperc) / 100
+                                            discountamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.discountperc) / 100
+                                            recoveryamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.coperc) / 100
                                             diffamountroom = roomrentdiscountamount - discountamt
                                         ElseIf hidCopaybased.Value = "N" Then
-                                            discountamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.discountperc) / 100
+                                            discountamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.discountperc) / 100
                                             diffamountroom = roomrentdiscountamount - discountamt
-                                            recoveryamt = diffamountroom * Convert.ToDouble(objDischarge.coperc) / 100
+                                            recoveryamt = diffamountroom * Convert.ToDouble(objRoomRent.coperc) / 100
                                         ElseIf hidCopaybased.Value = "D" Then
-                                            recoveryamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.coperc) / 100
-                                            discountamt = (roomrentdiscountamount - recoveryamt) * Convert.ToDouble(objDischarge.discountperc) / 100
+                                            recoveryamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.coperc) / 100
+                                            discountamt = (roomrentdiscountamount - recoveryamt) * Convert.ToDouble(objRoomRent.discountperc) / 100
                                             diffamountroom = roomrentdiscountamount - discountamt
                                         End If
                                     Else
-                                        discountamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.discountperc) / 100
-                                        recoveryamt = roomrentdiscountamount * Convert.ToDouble(objDischarge.coperc) / 100
+                                        discountamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.discountperc) / 100
+                                        recoveryamt = roomrentdiscountamount * Convert.ToDouble(objRoomRent.coperc) / 100
                                         diffamountroom = roomrentdiscountamount - discountamt
                                     End If
                                     ' The room type's tax rate, on the amount after discount when
                                     ' its tax is on net.
-                                    RoomTax = IIf(objDischarge.Taxonnet = "Y", diffamountroom, roomrentdiscountamount) * taxperc / 100
+                                    RoomTax = IIf(objRoomRent.Taxonnet = "Y", diffamountroom, roomrentdiscountamount) * taxperc / 100
                                     totalroomtax = totalroomtax + RoomTax
                                     totroomtax = totroomtax + RoomTax
                                     ' totroomdiscountamt is cleared per room, not per pass, so a
@@ -418,8 +418,8 @@ Partial Class IP_IpPackageBilling
                             ' totalAmt. Rows newly matched here count only in totalauthamount and
                             ' get no colour. Any row not in the package clears dline, so the
                             ' header's include-all box is ticked only when every row is in.
-                            If dumstr1 = pkstr Or newsvcbill = True Then
-                                If dumstr1 = pkstr Then
+                            If rowPkcode = pkstr Or newsvcbill = True Then
+                                If rowPkcode = pkstr Then
                                     drow("Pkc_Color") = "Y"
                                     totalAmt = totalAmt + Val(drow("TotalNet"))
                                 End If
@@ -431,7 +431,7 @@ Partial Class IP_IpPackageBilling
                             Else
                                 dline = False
                                 drow("Pkc_Color") = "N"
-                                drow("Pk_Code") = dumstr1
+                                drow("Pk_Code") = rowPkcode
                                 drow("Pkc_Status") = "N"
                                 ' Such a row stays editable only when it has no package code; rows
                                 ' tied to another package are locked.
@@ -440,8 +440,8 @@ Partial Class IP_IpPackageBilling
                             dt.Rows.Add(drow)
                             s_NoOfRows = s_NoOfRows + 1
                         Loop Until moveNext = False
-                        totrent = totrent + CDbl(strRommrentamount)
-                        Roomdiscountamont = Roomdiscountamont + TotDiscount
+                        totrent = totrent + CDbl(strRoomrentamount)
+                        Roomdiscountamount = Roomdiscountamount + TotDiscount
                         totnet = totnet + Convert.ToDouble(drow("TotalNet"))
                         totaltax = totaltax + Convert.ToDouble(drow("TotalTax"))
                         totSinglebypercentage = totSinglebypercentage + Convert.ToDouble(drow("Discount"))
@@ -506,21 +506,21 @@ Partial Class IP_IpPackageBilling
                         drow("Qty") = serv_count
                         Amount = Val(dt.Rows(g)("Rate"))
                         afterdisc = Val(dt.Rows(g)("Discount"))
-                        dumstr1 = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
-                        If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                        rowPkcode = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
+                        If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
                             For pcount = 0 To dtPackage.Rows.Count - 1
                                 gen_count = CInt(dtPackage.Rows(pcount)("Qty"))
                                 stdate = dtPackage.Rows(pcount)("St_Date")
                                 enddate = dtPackage.Rows(pcount)("End_Date")
-                                _genFun.ConvertToDate(stdate, SDAte1, "dd/MM/yyyy")
+                                _genFun.ConvertToDate(stdate, PkStdate, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(enddate, EdateCalc, "dd/MM/yyyy")
-                                bedcat = dt.Rows(g)("Billdate")
-                                _genFun.ConvertToDate(bedcat, SDate, "dd/MM/yyyy")
+                                billdate = dt.Rows(g)("Billdate")
+                                _genFun.ConvertToDate(billdate, SDate, "dd/MM/yyyy")
                                 ' A bill line matches a package line by item code and a bill date
                                 ' inside the package's start and end dates. Both ends are
                                 ' included, and only dates are compared. The first match with
                                 ' quota left is used.
-                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count > 0 Then
+                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= PkStdate And SDate <= EdateCalc And gen_count > 0 Then
                                     ' The row keeps its billed quantity in every case; only the
                                     ' quota shrinks, by whichever is smaller. Example: 5 billed
                                     ' against a quota of 3 leaves the quota at 0; 2 billed against
@@ -551,8 +551,8 @@ Partial Class IP_IpPackageBilling
                         ' Net is quantity times rate less the bill's discount: 2 × 250.00 − 50.00
                         ' = 450.00.
                         drow("Net") = FormatNumber(Val(drow("Qty")) * Amount - afterdisc, decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                        If dumstr1 = pkstr Or newsvcbill = True Then
-                            If dumstr1 = pkstr Then
+                        If rowPkcode = pkstr Or newsvcbill = True Then
+                            If rowPkcode = pkstr Then
                                 drow("Pkc_Color") = "Y"
                                 totalAmt = totalAmt + Val(drow("Net"))
                             End If
@@ -564,7 +564,7 @@ Partial Class IP_IpPackageBilling
                         Else
                             dline = False
                             drow("Pkc_Color") = "N"
-                            drow("Pk_Code") = dumstr1
+                            drow("Pk_Code") = rowPkcode
                             drow("Pkc_Status") = "N"
                             drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                         End If
@@ -622,20 +622,20 @@ Partial Class IP_IpPackageBilling
                         drow("Gross") = FormatNumber(Val(dt.Rows(g)("Gross")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                         drow("Discount") = FormatNumber(Val(dt.Rows(g)("Discount")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                         drow("Net") = FormatNumber(Val(dt.Rows(g)("Net")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                        dumstr1 = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
-                        If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                        rowPkcode = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
+                        If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
                             For pcount = 0 To dtPackage.Rows.Count - 1
                                 gen_count = CInt(dtPackage.Rows(pcount)("Qty"))
                                 stdate = dtPackage.Rows(pcount)("St_Date")
                                 enddate = dtPackage.Rows(pcount)("End_Date")
-                                _genFun.ConvertToDate(stdate, SDAte1, "dd/MM/yyyy")
+                                _genFun.ConvertToDate(stdate, PkStdate, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(enddate, EdateCalc, "dd/MM/yyyy")
-                                bedcat = dt.Rows(g)("Billdate")
-                                _genFun.ConvertToDate(bedcat, SDate, "dd/MM/yyyy")
+                                billdate = dt.Rows(g)("Billdate")
+                                _genFun.ConvertToDate(billdate, SDate, "dd/MM/yyyy")
                                 ' Any visit whose code and date fall within a package line with
                                 ' quota left is marked as package; its amounts come from the bill
                                 ' unchanged.
-                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count > 0 Then
+                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= PkStdate And SDate <= EdateCalc And gen_count > 0 Then
                                     If serv_count > gen_count Then
                                     Else
                                         dtPackage.Rows(pcount)("Qty") = gen_count - serv_count
@@ -648,8 +648,8 @@ Partial Class IP_IpPackageBilling
                         End If
 
 
-                        If dumstr1 = pkstr Or newsvcbill = True Then
-                            If dumstr1 = pkstr Then
+                        If rowPkcode = pkstr Or newsvcbill = True Then
+                            If rowPkcode = pkstr Then
                                 drow("Pkc_Color") = "Y"
                                 totalAmt = totalAmt + Val(drow("Net"))
                             End If
@@ -661,7 +661,7 @@ Partial Class IP_IpPackageBilling
                         Else
                             dline = False
                             drow("Pkc_Color") = "N"
-                            drow("Pk_Code") = dumstr1
+                            drow("Pk_Code") = rowPkcode
                             drow("Pkc_Status") = "N"
                             drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                         End If
@@ -725,22 +725,22 @@ Partial Class IP_IpPackageBilling
                         drow("Progroup") = dt.Rows(g)("Progroup")
                         Amount = Val(dt.Rows(g)("Rate"))
                         afterdisc = Val(dt.Rows(g)("Discount"))
-                        dumstr1 = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
-                        If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                        rowPkcode = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
+                        If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
                             For pcount = 0 To dtPackage.Rows.Count - 1
                                 ' A null quota counts as 0.
                                 gen_count = CInt(IIf(IsDBNull(dtPackage.Rows(pcount)("Qty")), 0, dtPackage.Rows(pcount)("Qty")))
                                 stdate = dtPackage.Rows(pcount)("St_Date")
                                 enddate = dtPackage.Rows(pcount)("End_Date")
-                                _genFun.ConvertToDate(stdate, SDAte1, "dd/MM/yyyy")
+                                _genFun.ConvertToDate(stdate, PkStdate, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(enddate, EdateCalc, "dd/MM/yyyy")
-                                bedcat = dt.Rows(g)("Billdate")
-                                _genFun.ConvertToDate(bedcat, SDate, "dd/MM/yyyy")
+                                billdate = dt.Rows(g)("Billdate")
+                                _genFun.ConvertToDate(billdate, SDate, "dd/MM/yyyy")
                                 ' With procedures included, only package lines with quota left can
                                 ' match. Without them, a line whose quota is already 0 still
                                 ' matches, since the test is gen_count >= 0.
                                 If includeproc = True Then
-                                    If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count > 0 Then
+                                    If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= PkStdate And SDate <= EdateCalc And gen_count > 0 Then
                                         If serv_count > gen_count Then
                                             drow("Qty") = serv_count
                                             dtPackage.Rows(pcount)("Qty") = 0
@@ -760,7 +760,7 @@ Partial Class IP_IpPackageBilling
                                         Exit For
                                     End If
                                 Else
-                                    If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count >= 0 Then
+                                    If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= PkStdate And SDate <= EdateCalc And gen_count >= 0 Then
                                         If serv_count > gen_count Then
                                             drow("Qty") = serv_count
                                             dtPackage.Rows(pcount)("Qty") = 0
@@ -798,10 +798,10 @@ Partial Class IP_IpPackageBilling
                         ' package. Every other line is marked in and added to totalauthamount, but
                         ' not to totalAmt.
                         If includeproc = False And excludeall = True Then
-                            If dumstr1 = pkstr Or newsvcbill = True Then
+                            If rowPkcode = pkstr Or newsvcbill = True Then
                                 dline = False
                                 drow("Pkc_Color") = "N"
-                                drow("Pk_Code") = dumstr1
+                                drow("Pk_Code") = rowPkcode
                                 drow("Pkc_Status") = "N"
                                 drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                                 newsvcbill = False
@@ -813,8 +813,8 @@ Partial Class IP_IpPackageBilling
                                 totalauthamount = totalauthamount + Val(drow("Net"))
                             End If
                         Else
-                            If dumstr1 = pkstr Or newsvcbill = True Then
-                                If dumstr1 = pkstr Then
+                            If rowPkcode = pkstr Or newsvcbill = True Then
+                                If rowPkcode = pkstr Then
                                     drow("Pkc_Color") = "Y"
                                     totalAmt = totalAmt + Val(drow("Net"))
                                 End If
@@ -826,7 +826,7 @@ Partial Class IP_IpPackageBilling
                             Else
                                 dline = False
                                 drow("Pkc_Color") = "N"
-                                drow("Pk_Code") = dumstr1
+                                drow("Pk_Code") = rowPkcode
                                 drow("Pkc_Status") = "N"
                                 drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                             End If
@@ -907,20 +907,20 @@ Partial Class IP_IpPackageBilling
                         drow("Discount") = FormatNumber(Val(dt.Rows(g)("Discount")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                         drow("Net") = FormatNumber(Val(dt.Rows(g)("Net")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
 
-                        dumstr1 = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
+                        rowPkcode = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
 
-                        If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                        If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
 
                             For pcount = 0 To dtPackage.Rows.Count - 1
                                 gen_count = CInt(IIf(IsDBNull(dtPackage.Rows(pcount)("Qty")), 0, dtPackage.Rows(pcount)("Qty")))
                                 stdate = dtPackage.Rows(pcount)("St_Date")
                                 enddate = dtPackage.Rows(pcount)("End_Date")
-                                _genFun.ConvertToDate(stdate, SDAte1, "dd/MM/yyyy")
+                                _genFun.ConvertToDate(stdate, PkStdate, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(enddate, EdateCalc, "dd/MM/yyyy")
-                                bedcat = dt.Rows(g)("Billdate")
-                                _genFun.ConvertToDate(bedcat, SDate, "dd/MM/yyyy")
+                                billdate = dt.Rows(g)("Billdate")
+                                _genFun.ConvertToDate(billdate, SDate, "dd/MM/yyyy")
                                 ' Package lines with zero quota left still match here.
-                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count >= 0 Then
+                                If dtPackage.Rows(pcount)("Pd_Code") = dt.Rows(g)("Itemcode") And SDate >= PkStdate And SDate <= EdateCalc And gen_count >= 0 Then
                                     If serv_count > gen_count Then
                                         dtPackage.Rows(pcount)("Qty") = 0
                                         serv_count = serv_count - gen_count
@@ -943,10 +943,10 @@ Partial Class IP_IpPackageBilling
                         ' Same reversal as for bills, driven by the medicine flag instead of the
                         ' procedure flag.
                         If includemed = False And excludeall = True Then
-                            If dumstr1 = pkstr Or newsvcbill = True Then
+                            If rowPkcode = pkstr Or newsvcbill = True Then
                                 dline = False
                                 drow("Pkc_Color") = "N"
-                                drow("Pk_Code") = dumstr1
+                                drow("Pk_Code") = rowPkcode
                                 drow("Pkc_Status") = "N"
                                 drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                                 newsvcbill = False
@@ -958,8 +958,8 @@ Partial Class IP_IpPackageBilling
                                 totalauthamount = totalauthamount + Val(drow("Net"))
                             End If
                         Else
-                            If dumstr1 = pkstr Or newsvcbill = True Then
-                                If dumstr1 = pkstr Then
+                            If rowPkcode = pkstr Or newsvcbill = True Then
+                                If rowPkcode = pkstr Then
                                     drow("Pkc_Color") = "Y"
                                     totalAmt = totalAmt + Val(drow("Net"))
                                 End If
@@ -971,7 +971,7 @@ Partial Class IP_IpPackageBilling
                             Else
                                 dline = False
                                 drow("Pkc_Color") = "N"
-                                drow("Pk_Code") = dumstr1
+                                drow("Pk_Code") = rowPkcode
                                 drow("Pkc_Status") = "N"
                                 drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                             End If
@@ -1029,9 +1029,9 @@ genamt:
                         drow("Surgery") = dt.Rows(g)("Surgery")
                         Amount = Val(dt.Rows(g)("Gross"))
                         afterdisc = Val(dt.Rows(g)("Discount"))
-                        dumstr1 = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
+                        rowPkcode = IIf(IsDBNull(dt.Rows(g)("Pk_Code")), "", dt.Rows(g)("Pk_Code"))
 
-                        If (dumstr1 = "" Or dumstr1 = pkstr) And excludeall = True Then
+                        If (rowPkcode = "" Or rowPkcode = pkstr) And excludeall = True Then
                             For pcount = 0 To dtPackage.Rows.Count - 1
 
                                 ' With gen_count fixed at 1 the quota test always passes. A
@@ -1041,11 +1041,11 @@ genamt:
                                 gen_count = 1
                                 stdate = dtPackage.Rows(pcount)("St_Date")
                                 enddate = dtPackage.Rows(pcount)("End_Date")
-                                _genFun.ConvertToDate(stdate, SDAte1, "dd/MM/yyyy")
+                                _genFun.ConvertToDate(stdate, PkStdate, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(enddate, EdateCalc, "dd/MM/yyyy")
-                                bedcat = dt.Rows(g)("Billdate")
-                                _genFun.ConvertToDate(bedcat, SDate, "dd/MM/yyyy")
-                                If dtPackage.Rows(pcount)("Sr_Code") = dt.Rows(g)("Sr_Code") And SDate >= SDAte1 And SDate <= EdateCalc And gen_count > 0 Then
+                                billdate = dt.Rows(g)("Billdate")
+                                _genFun.ConvertToDate(billdate, SDate, "dd/MM/yyyy")
+                                If dtPackage.Rows(pcount)("Sr_Code") = dt.Rows(g)("Sr_Code") And SDate >= PkStdate And SDate <= EdateCalc And gen_count > 0 Then
                                     newsvcbill = True
                                     Exit For
                                 End If
@@ -1056,8 +1056,8 @@ genamt:
                         drow("Discount") = FormatNumber(Val(dt.Rows(g)("Discount")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                         drow("Net") = FormatNumber(Val(dt.Rows(g)("Net")), decCount, TriState.UseDefault, TriState.UseDefault, TriState.False)
 
-                        If dumstr1 = pkstr Or newsvcbill = True Then
-                            If dumstr1 = pkstr Then
+                        If rowPkcode = pkstr Or newsvcbill = True Then
+                            If rowPkcode = pkstr Then
                                 drow("Pkc_Color") = "Y"
                                 totalAmt = totalAmt + Val(drow("Net"))
                             End If
@@ -1069,7 +1069,7 @@ genamt:
                         Else
                             dline = False
                             drow("Pkc_Color") = "N"
-                            drow("Pk_Code") = dumstr1
+                            drow("Pk_Code") = rowPkcode
                             drow("Pkc_Status") = "N"
                             drow("Pkc_Enable") = IIf(drow("Pk_Code") = "", "Y", "N")
                         End If
